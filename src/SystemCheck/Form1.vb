@@ -118,7 +118,7 @@ Public Class Form1
 
         ' OSinfo stays Nothing for any major version not listed above, so the major version is
         ' zeroed here to send the processor and graphics checks below to their "could not be
-        ' tested" branch. This zero is stored in si and stays there for later runs from Refresh.
+        ' tested" branch.
         If IsNothing(OSinfo) = True Then
             si.OSversionMajor = 0
         End If
@@ -173,6 +173,7 @@ Public Class Form1
             si.Approved = False
         End If
         GraphName.Text = si.Graphics
+        GraphError.Text = ""
         If si.OSversionMajor <> 0 And si.WEI_status Then
             ' Both the 2D and the 3D score must be above their minimums.
             If Convert.ToDouble(OSinfo.gpuscore) < si.WEI_Graphics And Convert.ToDouble(OSinfo.gpu3Dscore) < si.WEI_3DGraphics Then
@@ -329,6 +330,7 @@ Public Class Form1
         psiCmd.UseShellExecute = False
         Dim procCmd As Process = Process.Start(psiCmd)
         If procCmd.WaitForExit(300000) Then
+            si = New SystemInfo()
             FillForm()
         End If
     End Sub

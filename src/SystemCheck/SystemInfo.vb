@@ -80,7 +80,7 @@ Public Class SystemInfo
 
     Public ClientVersion As Integer = 0
 
-    Public BatteryStatus As BatteryChargeStatus = System.Windows.Forms.SystemInformation.PowerStatus.BatteryChargeStatus
+    Public BatteryStatus As BatteryChargeStatus = BatteryChargeStatus.Unknown
 
     Private sm As ServiceManagement = New ServiceManagement()
 
@@ -311,6 +311,12 @@ Public Class SystemInfo
                 End If
             End If
         Next
+
+        Try
+            BatteryStatus = System.Windows.Forms.SystemInformation.PowerStatus.BatteryChargeStatus
+        Catch ex As Exception
+
+        End Try
 
     End Sub
 

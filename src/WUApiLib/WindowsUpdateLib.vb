@@ -80,6 +80,20 @@ Namespace WUApiLib
             Get
             End Get
         End Property
+        <DispId(1610743814)>
+        Public Overridable ReadOnly Property ServiceEnabled As Boolean Implements IAutomaticUpdates2.ServiceEnabled, IAutomaticUpdates.ServiceEnabled
+            <MethodImpl(MethodImplOptions.InternalCall)>
+            <DispId(1610743814)>
+            Get
+            End Get
+        End Property
+        <DispId(1610743813)>
+        Public Overridable ReadOnly Property Settings As <MarshalAs(UnmanagedType.Interface)> IAutomaticUpdatesSettings Implements IAutomaticUpdates2.Settings, IAutomaticUpdates.Settings
+            <MethodImpl(MethodImplOptions.InternalCall)>
+            <DispId(1610743813)>
+            Get
+            End Get
+        End Property
 
     End Class
 

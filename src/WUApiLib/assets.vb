@@ -3,6 +3,10 @@ Imports System.Runtime.CompilerServices
 Imports System.Runtime.InteropServices
 
 Namespace WUApiLib
+<ComImport(), Guid("4A2F5C31-CFD9-410E-B7FB-29A653973A0F"), CoClass(GetType(AutomaticUpdatesClass)), ComVisible(True)> Public Interface AutomaticUpdates
+    Inherits IAutomaticUpdates2
+End Interface
+
 <ComVisible(True)> Public Enum AutomaticUpdatesUserType
     auutCurrentUser = 1
     auutLocalAdministrator = 2
@@ -67,6 +71,8 @@ End Enum
     ''' </summary>
     <MethodImpl(MethodImplOptions.InternalCall), DispId(1610743811)> Sub [Resume]()
     <MethodImpl(MethodImplOptions.InternalCall), DispId(1610743812)> Sub ShowSettingsDialog()
+    <DispId(1610743813)> ReadOnly Property Settings As <MarshalAs(UnmanagedType.Interface)> IAutomaticUpdatesSettings
+    <DispId(1610743814)> ReadOnly Property ServiceEnabled As Boolean
     <MethodImpl(MethodImplOptions.InternalCall), DispId(1610743815)> Sub EnableService()
 End Interface
 
@@ -81,6 +87,8 @@ End Interface
     <MethodImpl(MethodImplOptions.InternalCall), DispId(1610743810)> Shadows Sub Pause()
     <MethodImpl(MethodImplOptions.InternalCall), DispId(1610743811)> Shadows Sub [Resume]()
     <MethodImpl(MethodImplOptions.InternalCall), DispId(1610743812)> Shadows Sub ShowSettingsDialog()
+    <DispId(1610743813)> Shadows ReadOnly Property Settings As <MarshalAs(UnmanagedType.Interface)> IAutomaticUpdatesSettings
+    <DispId(1610743814)> Shadows ReadOnly Property ServiceEnabled As Boolean
     <MethodImpl(MethodImplOptions.InternalCall), DispId(1610743815)> Shadows Sub EnableService()
     <DispId(1610809345)> ReadOnly Property Results As <MarshalAs(UnmanagedType.Interface)> IAutomaticUpdatesResults
 End Interface
@@ -92,6 +100,13 @@ End Interface
     ''' </summary>
     <DispId(1610743809)> ReadOnly Property LastSearchSuccessDate As <MarshalAs(UnmanagedType.Struct)> Object
     <DispId(1610743810)> ReadOnly Property LastInstallationSuccessDate As <MarshalAs(UnmanagedType.Struct)> Object
+End Interface
+
+<ComImport(), Guid("2EE48F22-AF3C-405F-8970-F71BE12EE9A2"), TypeLibType(4288S), ComVisible(True)> Public Interface IAutomaticUpdatesSettings
+End Interface
+
+<ComImport(), Guid("6ABC136A-C3CA-4384-8171-CB2B1E59B8DC"), TypeLibType(4288S), ComVisible(True)> Public Interface IAutomaticUpdatesSettings2
+    Inherits IAutomaticUpdatesSettings
 End Interface
 
 <ComImport(), Guid("B587F5C3-F57E-485F-BBF5-0D181C5CD0DC"), TypeLibType(4288S), ComVisible(True)> Public Interface IAutomaticUpdatesSettings3
@@ -155,5 +170,79 @@ End Interface
     <MethodImpl(MethodImplOptions.InternalCall), DispId(1610743812)> Sub CleanUp()
     <MethodImpl(MethodImplOptions.InternalCall), DispId(1610743813)> Function GetProgress() As <MarshalAs(UnmanagedType.Interface)> IDownloadProgress
     <MethodImpl(MethodImplOptions.InternalCall), DispId(1610743814)> Sub RequestAbort()
+End Interface
+
+<ComImport(), Guid("FA565B23-498C-47A0-979D-E7D5B1813360"), TypeLibType(4288S), ComVisible(True)> Public Interface IDownloadCompletedCallbackArgs
+End Interface
+
+<ComImport(), Guid("D31A5BAC-F719-4178-9DBB-5E2CB47FD18A"), TypeLibType(4288S), ComVisible(True)> Public Interface IDownloadProgress
+End Interface
+
+<ComImport(), Guid("7C907864-346C-4AEB-8F3F-57DA289F969F"), TypeLibType(4288S), ComVisible(True)> Public Interface IImageInformation
+End Interface
+
+<ComImport(), Guid("7366EA16-7A1A-4EA2-B042-973D3E9CD99B"), TypeLibType(4288S), ComVisible(True)> Public Interface ISearchJob
+End Interface
+
+<ComImport(), Guid("D40CFF62-E08C-4498-941A-01E25F0FD33C"), TypeLibType(4288S), ComVisible(True)> Public Interface ISearchResult
+End Interface
+
+<ComImport(), Guid("EFF90582-2DDC-480F-A06D-60F3FBC362C3"), TypeLibType(4288S), ComVisible(True)> Public Interface IStringCollection
+    Inherits IEnumerable
+    <DispId(1610743809)> ReadOnly Property Count As Integer
+    <DispId(1610743810)> ReadOnly Property [ReadOnly] As Boolean
+    <MethodImpl(MethodImplOptions.InternalCall), DispId(1610743811)> Function Add(<[In], MarshalAs(UnmanagedType.BStr)> value As String) As Integer
+    <MethodImpl(MethodImplOptions.InternalCall), DispId(1610743812)> Sub Clear()
+    <MethodImpl(MethodImplOptions.InternalCall), DispId(1610743813)> Function Copy() As <MarshalAs(UnmanagedType.Interface)> StringCollection
+    <MethodImpl(MethodImplOptions.InternalCall), DispId(1610743814)> Sub Insert(<[In]> index As Integer, <[In], MarshalAs(UnmanagedType.BStr)> value As String)
+    <MethodImpl(MethodImplOptions.InternalCall), DispId(1610743815)> Sub RemoveAt(<[In]> index As Integer)
+End Interface
+
+<ComImport(), Guid("ADE87BF7-7B56-4275-8FAB-B9B0E591844B"), TypeLibType(4288S), ComVisible(True)> Public Interface ISystemInformation
+    <DispId(1610743809)> ReadOnly Property OemHardwareSupportLink As <MarshalAs(UnmanagedType.BStr)> String
+    <DispId(1610743810)> ReadOnly Property RebootRequired As Boolean
+End Interface
+
+<ComImport(), Guid("6A92B07A-D821-4682-B423-5C805022CC4D"), TypeLibType(4288S), ComVisible(True)> Public Interface IUpdate
+End Interface
+
+<ComImport(), Guid("07F7438C-7709-4CA5-B518-91279288134E"), TypeLibType(4288S), ComVisible(True)> Public Interface IUpdateCollection
+    Inherits IEnumerable
+    <DispId(1610743809)> ReadOnly Property Count As Integer
+    <DispId(1610743810)> ReadOnly Property [ReadOnly] As Boolean
+    <MethodImpl(MethodImplOptions.InternalCall), DispId(1610743811)> Function Add(<[In], MarshalAs(UnmanagedType.Interface)> value As IUpdate) As Integer
+    <MethodImpl(MethodImplOptions.InternalCall), DispId(1610743812)> Sub Clear()
+    <MethodImpl(MethodImplOptions.InternalCall), DispId(1610743813)> Function Copy() As <MarshalAs(UnmanagedType.Interface)> UpdateCollection
+    <MethodImpl(MethodImplOptions.InternalCall), DispId(1610743814)> Sub Insert(<[In]> index As Integer, <[In], MarshalAs(UnmanagedType.Interface)> value As IUpdate)
+    <MethodImpl(MethodImplOptions.InternalCall), DispId(1610743815)> Sub RemoveAt(<[In]> index As Integer)
+End Interface
+
+<ComImport(), Guid("A7F04F3C-A290-435B-AADF-A116C3357A5C"), TypeLibType(4288S), ComVisible(True)> Public Interface IUpdateHistoryEntryCollection
+End Interface
+
+<ComImport(), Guid("04C6895D-EAF2-4034-97F3-311DE9BE413A"), TypeLibType(4288S), ComVisible(True)> Public Interface IUpdateSearcher3
+    <MethodImpl(MethodImplOptions.InternalCall), DispId(1610743816)> Function BeginSearch(<[In], MarshalAs(UnmanagedType.BStr)> criteria As String, <[In], MarshalAs(UnmanagedType.IUnknown)> onCompleted As Object, <[In], MarshalAs(UnmanagedType.Struct)> state As Object) As <MarshalAs(UnmanagedType.Interface)> ISearchJob
+    <MethodImpl(MethodImplOptions.InternalCall), DispId(1610743817)> Function EndSearch(<[In], MarshalAs(UnmanagedType.Interface)> searchJob As ISearchJob) As <MarshalAs(UnmanagedType.Interface)> ISearchResult
+    <MethodImpl(MethodImplOptions.InternalCall), DispId(1610743818)> Function EscapeString(<[In], MarshalAs(UnmanagedType.BStr)> unescaped As String) As <MarshalAs(UnmanagedType.BStr)> String
+    <MethodImpl(MethodImplOptions.InternalCall), DispId(1610743819)> Function QueryHistory(<[In]> startIndex As Integer, <[In]> Count As Integer) As <MarshalAs(UnmanagedType.Interface)> IUpdateHistoryEntryCollection
+    <MethodImpl(MethodImplOptions.InternalCall), DispId(1610743820)> Function Search(<[In], MarshalAs(UnmanagedType.BStr)> criteria As String) As <MarshalAs(UnmanagedType.Interface)> ISearchResult
+    <MethodImpl(MethodImplOptions.InternalCall), DispId(1610743822)> Function GetTotalHistoryCount() As Integer
+    <DispId(1610874881), ComAliasName("WUApiLib.SearchScope")> Property SearchScope As <ComAliasName("WUApiLib.SearchScope")> WUApiLib.SearchScope
+End Interface
+
+<ComImport(), Guid("EFF90582-2DDC-480F-A06D-60F3FBC362C3"), CoClass(GetType(StringCollectionClass)), ComVisible(True)> Public Interface StringCollection
+    Inherits IStringCollection
+End Interface
+
+<ComImport(), Guid("ADE87BF7-7B56-4275-8FAB-B9B0E591844B"), CoClass(GetType(SystemInformationClass)), ComVisible(True)> Public Interface SystemInformation
+    Inherits ISystemInformation
+End Interface
+
+<ComImport(), Guid("07F7438C-7709-4CA5-B518-91279288134E"), CoClass(GetType(UpdateCollectionClass)), ComVisible(True)> Public Interface UpdateCollection
+    Inherits IUpdateCollection
+End Interface
+
+<ComImport(), Guid("04C6895D-EAF2-4034-97F3-311DE9BE413A"), CoClass(GetType(UpdateSearcherClass)), ComVisible(True)> Public Interface UpdateSearcher
+    Inherits IUpdateSearcher3
 End Interface
 End Namespace
