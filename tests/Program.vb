@@ -11,7 +11,7 @@ Imports Xunit
 Namespace SystemCheck.Tests
 ''' <summary>
 ''' Starts the program as its users do (Form1's Main) on a machine file for the stand-ins, closes
-''' its message boxes from a timer, noting their text, and runs a check on the loaded form.
+''' its message boxes from a timer, noting their text, and runs a check once the form is shown.
 ''' </summary>
 Public Class Program
 
@@ -52,7 +52,7 @@ Public Class Program
         AddHandler checker.Tick,
             Sub()
                 Dim main As Form = Application.OpenForms.OfType(Of Form1)().FirstOrDefault()
-                If checking OrElse main Is Nothing OrElse New StackTrace().GetFrames().Any(Function(f) f.GetMethod().Name = "Form1_Load") Then Return
+                If checking OrElse main Is Nothing OrElse main.IsDisposed OrElse Not CBool(GetType(Form).GetField("shown_raised", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(main)) Then Return
                 checking = True
                 Try
                     If check IsNot Nothing Then check(main)
