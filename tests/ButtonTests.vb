@@ -1,4 +1,3 @@
-Imports System.IO
 Imports System.Windows.Forms
 Imports Xunit
 
@@ -7,8 +6,7 @@ Public Class ButtonTests
 
     <Fact>
     Public Sub RefreshAssessesTheMachineAndChecksAgain()
-        Dim unassessed As String = File.ReadAllText(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "..", "stubs", "unassessed.ini"))
-        Program.Run(unassessed,
+        Program.Run(Program.StubMachine("unassessed.ini"),
             Sub(form)
                 Assert.Equal("performance could not be tested", Program.Row(form, "ProcError"))
                 Assert.Contains("Click refresh to update performance check.", Program.Row(form, "ResultLabel"))

@@ -15,7 +15,11 @@ Namespace SystemCheck.Tests
 ''' </summary>
 Public Class Program
 
-    Public Shared ReadOnly Sample As String = File.ReadAllText(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "..", "stubs", "machine.ini"))
+    Public Shared Function StubMachine(name As String) As String
+        Return File.ReadAllText(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "..", "stubs", name))
+    End Function
+
+    Public Shared ReadOnly Sample As String = StubMachine("machine.ini")
 
     ''' <summary>
     ''' Writes the machine file that the stand-ins read; Nothing leaves SYSTEMCHECK_MACHINE unset.
