@@ -14,6 +14,7 @@ Public Enum ServiceControllerStatus
 End Enum
 
 Public Class ServiceController
+    Implements IDisposable
 
     Private ReadOnly serviceName As String
 
@@ -33,6 +34,9 @@ Public Class ServiceController
             Return [Enum].Parse(GetType(ServiceControllerStatus), service.Values("State").Replace(" ", ""), True)
         End Get
     End Property
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+    End Sub
 
 End Class
 End Namespace

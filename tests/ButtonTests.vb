@@ -10,7 +10,7 @@ Public Class ButtonTests
             Sub(form)
                 Assert.Equal("performance could not be tested", Program.Row(form, "ProcError"))
                 Assert.Contains("Click refresh to update performance check.", Program.Row(form, "ResultLabel"))
-                CType(form.Controls("RefreshButton"), Button).PerformClick()
+                Program.Refresh(form)
                 Assert.Equal("pass", Program.Icon(form, "ProcPict"))
                 Assert.Equal("", Program.Row(form, "ProcError"))
                 Assert.Equal("pass", Program.Icon(form, "GraphicsPict"))
@@ -23,7 +23,7 @@ Public Class ButtonTests
     Public Sub RefreshWithoutAnAssessmentStillCannotTestPerformance()
         Dim messages As List(Of String) = Program.Run(Program.Sample.Replace("[Win32_WinSAT]", "[NoWinSAT]"),
             Sub(form)
-                CType(form.Controls("RefreshButton"), Button).PerformClick()
+                Program.Refresh(form)
                 Assert.Equal("performance could not be tested", Program.Row(form, "ProcError"))
                 Assert.Equal("warning", Program.Icon(form, "GraphicsPict"))
             End Sub)

@@ -77,6 +77,18 @@ Public Class Program
         Return messages
     End Function
 
+    ''' <summary>
+    ''' Clicks Refresh and lets the form run until the assessment and the check after it are over.
+    ''' </summary>
+    Public Shared Sub Refresh(form As Form)
+        Dim button As Button = CType(form.Controls("RefreshButton"), Button)
+        button.PerformClick()
+        Do Until button.Enabled OrElse form.IsDisposed
+            Application.DoEvents()
+            Thread.Sleep(10)
+        Loop
+    End Sub
+
     Public Shared Function Row(form As Form, name As String) As String
         Return form.Controls(name).Text
     End Function

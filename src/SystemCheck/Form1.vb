@@ -76,6 +76,7 @@ Public Class Form1
         ' The tag holds the Windows result: 0 failed, 1 warning, 2 passed. It picks the icon
         ' further down.
         OSPict.Tag = 2
+        OSError.Text = ""
         If si.OSversionMajor = CStr(10) Then
             ' Only major version 10 can pass. Builds up to and including 18363 get the warning
             ' state.
@@ -97,6 +98,7 @@ Public Class Form1
             SetError(OSError, "update your windows version", OSName)
             si.Approved = False
         End If
+        LangError.Text = ""
         ' This matches "en" or "nl" anywhere in the language ID, ignoring case.
         If Not si.OSLanguageID.ToLower().Contains("en") And Not si.OSLanguageID.ToLower().Contains("nl") Then
             SetError(LangError, "english or dutch required", LangName)
@@ -158,6 +160,7 @@ Public Class Form1
         End If
 
         MemSize.Text = (si.Memory / 1024).ToString("F2") & " GB"
+        MemError.Text = ""
 
         ' Memory is in MB. 13500 is below 16384, so a 16 GB machine that reports a little less
         ' still passes. The same holds for 7500 against 8192.
@@ -189,6 +192,7 @@ Public Class Form1
             si.Approved = False
         End If
 
+        DiskError.Text = ""
         Try
             ' This keeps the drive root, for example "C:\" from "C:\Windows\system32". Partition
             ' names must match it exactly, apart from letter case. If nothing matches, the disk
@@ -268,6 +272,7 @@ Public Class Form1
         End If
 
         ScreenRes.Text = si.ScreenX & " x " & si.ScreenY
+        ScreenError.Text = ""
         If si.ScreenX < 1024 Or si.ScreenY < 768 Then
             SetError(ScreenError, "(1024 x 768 required)", ScreenRes)
             ScreenPict.Image = My.Resources.cross
@@ -319,7 +324,7 @@ Public Class Form1
         End If
     End Sub
 
-    Private Sub RefreshButton_Click(sender As Object, e As EventArgs) Handles RefreshButton.Click
+    Private Async Sub RefreshButton_Click(sender As Object, e As EventArgs) Handles RefreshButton.Click
         Dim systemRoot As String = Environment.GetEnvironmentVariable("SystemRoot")
         Dim psiCmd As ProcessStartInfo
         psiCmd = New ProcessStartInfo(systemRoot & "\system32\cmd.exe")
@@ -329,10 +334,13 @@ Public Class Form1
         psiCmd.CreateNoWindow = True
         psiCmd.UseShellExecute = False
         Dim procCmd As Process = Process.Start(psiCmd)
-        If procCmd.WaitForExit(300000) Then
+        RefreshButton.Enabled = False
+        If Await Task.Run(Function() procCmd.WaitForExit(300000)) Then
             si = New SystemInfo()
             FillForm()
         End If
+        RefreshButton.Enabled = True
+        procCmd.Dispose()
     End Sub
 
 End Class

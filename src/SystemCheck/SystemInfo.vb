@@ -400,10 +400,11 @@ Public Class SystemInfo
             Try
 
 
-                Dim controller As ServiceController = New ServiceController("wuauserv")
-                If controller.Status <> ServiceControllerStatus.Running Then
-                    Return False
-                End If
+                Using controller As ServiceController = New ServiceController("wuauserv")
+                    If controller.Status <> ServiceControllerStatus.Running Then
+                        Return False
+                    End If
+                End Using
 
 
             Catch ex As Exception
