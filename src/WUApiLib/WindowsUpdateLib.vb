@@ -30,9 +30,9 @@ Namespace WUApiLib
     End Enum
 
     <Guid("BFE18E9C-6D87-4450-B37C-E02F0B373803")>
-    <ClassInterface(0)>
+    <ClassInterface(ClassInterfaceType.None)>
     <ComImport()>
-    <TypeLibType(CShort(2))>
+    <TypeLibType(TypeLibTypeFlags.FCanCreate)>
     <ComVisible(True)>
     Partial Public Class AutomaticUpdatesClass
         Implements IAutomaticUpdates2, AutomaticUpdates
