@@ -77,10 +77,10 @@ Public Class Form1
         ' further down.
         OSPict.Tag = 2
         OSError.Text = ""
-        If si.OSversionMajor = CStr(10) Then
+        If si.OSversionMajor = "10" Then
             ' Only major version 10 can pass. Builds up to and including 18363 get the warning
             ' state.
-            If si.OSversionBuild <= 18363 Then
+            If si.OSversionBuild <= errlev.winbuild Then
                 OSPict.Tag = 1
             End If
         Else
@@ -164,9 +164,9 @@ Public Class Form1
 
         ' Memory is in MB. 13500 is below 16384, so a 16 GB machine that reports a little less
         ' still passes. The same holds for 7500 against 8192.
-        If si.Memory > 13500 Then
+        If si.Memory > errlev.memorysizeWarning Then
             MemPict.Image = My.Resources.accept
-        ElseIf si.Memory > 7500 Then
+        ElseIf si.Memory > errlev.memorysize Then
             MemPict.Image = My.Resources.exclamation
             SetError(MemError, "16 GB recommended", MemSize)
             si.Approved = False
@@ -204,23 +204,23 @@ Public Class Form1
                     ' Sizes are in GB. A disk above 125 GB but under 150 GB is a warning, and 125
                     ' GB or less fails. Free space is only checked when the size is 150 GB or
                     ' more.
-                    If part.size < 150 Then
-                        If part.size > 125 Then
+                    If part.size < errlev.disksizeWarning Then
+                        If part.size > errlev.disksize Then
                             DiskPict.Image = My.Resources.exclamation
-                            SetError(DiskError, 150 & " GB " & part.Name & " drive recommended", DiskSize)
+                            SetError(DiskError, errlev.disksizeWarning & " GB " & part.Name & " drive recommended", DiskSize)
                         Else
                             DiskPict.Image = My.Resources.cross
-                            SetError(DiskError, 125 & " GB " & part.Name & " drive required", DiskSize)
+                            SetError(DiskError, errlev.disksize & " GB " & part.Name & " drive required", DiskSize)
                         End If
 
                         si.Approved = False
-                    ElseIf part.freespace < 100 Then
-                        If part.freespace > 75 Then
+                    ElseIf part.freespace < errlev.diskfreeWarning Then
+                        If part.freespace > errlev.diskfree Then
                             DiskPict.Image = My.Resources.exclamation
-                            SetError(DiskError, 100 & " GB free space on " & part.Name & " recommended", DiskSize)
+                            SetError(DiskError, errlev.diskfreeWarning & " GB free space on " & part.Name & " recommended", DiskSize)
                         Else
                             DiskPict.Image = My.Resources.cross
-                            SetError(DiskError, 75 & " GB free space on " & part.Name & " required", DiskSize)
+                            SetError(DiskError, errlev.diskfree & " GB free space on " & part.Name & " required", DiskSize)
                         End If
 
                         si.Approved = False
