@@ -5,7 +5,7 @@ Imports System.Drawing.Text
 
 Namespace SystemCheck
 Public Class Form1
-    Dim ShowWPIError As Boolean = False
+    Dim ShowWEIError As Boolean = False
     Dim Submitted As Boolean = False
     Dim si As SystemInfo
     ''' <summary>
@@ -36,7 +36,7 @@ Public Class Form1
         si.Approved = True
 
         If (si.OSversionMajor = 60 Or si.OSversionMajor = 61) And Not si.WEI_status Then
-            ShowWPIError = True
+            ShowWEIError = True
         End If
 
 
@@ -307,7 +307,7 @@ Public Class Form1
         If Not si Is Nothing Then
             FillForm()
 
-            If ShowWPIError = True Then
+            If ShowWEIError = True Then
                 MessageBox.Show("Windows Experience Index not valid, select the properties from 'Computer' and rerun the W.E.I.", "Warning", MessageBoxButtons.OK, MessageBoxIcon.Warning)
             End If
         End If

@@ -42,7 +42,7 @@ Public Class SystemInfo
     Public OSLanguageID As String = My.Computer.Info.InstalledUICulture.TwoLetterISOLanguageName.ToLower + "," + System.Globalization.CultureInfo.CurrentUICulture.TwoLetterISOLanguageName.ToLower
     Public OS64bit As Boolean = False
 
-    Public BiosName As String = ""
+    Public BaseboardName As String = ""
     Public BiosVersion As String = ""
 
     Public ProductName As String = ""
@@ -173,8 +173,7 @@ Public Class SystemInfo
         moClass = New ManagementClass("Win32_BaseBoard")
         moCollection = moClass.GetInstances()
         For Each mo As ManagementBaseObject In moCollection
-            ' Despite its name, BiosName holds the baseboard manufacturer and product.
-            BiosName = mo("Manufacturer") & " " & mo("Product")
+            BaseboardName = mo("Manufacturer") & " " & mo("Product")
         Next
 
 
@@ -204,10 +203,10 @@ Public Class SystemInfo
             ' If ADSystemInfo fails, e.g. off a domain, OUname stays empty.
             Dim adsystem As Object = CreateObject("ADSystemInfo")
             OUname = adsystem.computername
-            Dim nems() = Split(adsystem.computername, ",")
+            Dim names() = Split(adsystem.computername, ",")
             ' "CN=PC01,OU=Sales,DC=corp,DC=local" first loses "CN=PC01". The steps below then
             ' reduce it to "Sales.corp.local".
-            OUname = OUname.Replace(nems(0), "")
+            OUname = OUname.Replace(names(0), "")
             OUname = OUname.Replace("OU=", "")
             OUname = OUname.Replace("DC=", "")
             OUname = OUname.Replace("CN=", "")
@@ -296,18 +295,18 @@ Public Class SystemInfo
 
         AntivirusInstalled()
 
-        For Each np As Screen In Screen.AllScreens
+        For Each display As Screen In Screen.AllScreens
             ' Each screen is treated as landscape, with the longer side in ScreenX. The screen
             ' with the largest long side wins, e.g. a portrait 1080x1920 gives 1920 by 1080.
-            If np.Bounds.Width > np.Bounds.Height Then
-                If ScreenX < np.Bounds.Width Then
-                    ScreenX = np.Bounds.Width
-                    ScreenY = np.Bounds.Height
+            If display.Bounds.Width > display.Bounds.Height Then
+                If ScreenX < display.Bounds.Width Then
+                    ScreenX = display.Bounds.Width
+                    ScreenY = display.Bounds.Height
                 End If
             Else
-                If ScreenX < np.Bounds.Height Then
-                    ScreenX = np.Bounds.Height
-                    ScreenY = np.Bounds.Width
+                If ScreenX < display.Bounds.Height Then
+                    ScreenX = display.Bounds.Height
+                    ScreenY = display.Bounds.Width
                 End If
             End If
         Next
